@@ -1,4 +1,4 @@
-Imports JaMP.PublicVariables
+Imports JaMP_Player.PublicVariables
 
 Namespace JaMP
 Partial Public Class Form1
@@ -45,7 +45,7 @@ Partial Public Class Form1
         Player.settings.autoStart = False
         ' Stores the handle of the hidden Communicator box under SOFTWARE\JaMP so a sender outside
         ' this form can find it and set its text; each text change arrives here as one message.
-        Call RegReader.RegistryModule.SaveToRegistry("SOFTWARE\JaMP", "CommunicatorHandle", Communicator.Handle)
+        Call RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\JaMP", "CommunicatorHandle", Communicator.Handle)
         Application.DoEvents()
 
         OpenPlaylist(System.IO.Path.Combine(Application.StartupPath, "DefaultPL.lst"), Playlist, True)
@@ -335,7 +335,7 @@ Partial Public Class Form1
             Call SongNameLoop()
             If DontAddToHist = False Then PlayHistory.AddItemToHist(FullPath)
         Catch
-            CouldNotOpenFile(StringParsing.RestoreFromPL(FullPath))
+            CouldNotOpenFile(FullPath)
         End Try
     End Sub
     Private Sub PlayThis(ByVal PLEntry As String)
@@ -428,7 +428,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub FileAssociationsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileAssociationsToolStripMenuItem.Click
-        FormAssociations.ShowDialog()
+        FormAssociations.ShowDialog(Me)
     End Sub
 
     Private Sub Playlist_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Playlist.MouseClick

@@ -34,7 +34,7 @@ Public Class FormAssociations
         Try
             ' IconName has the form "path,index". With no comma the index is 0. Any exception
             ' while splitting falls back to shell32.dll icon 116.
-            If JaMP.StringParsing.StringParsing.Count(IconName, ",") > 0 Then
+            If StringParsing.StringParsing.Count(IconName, ",") > 0 Then
                 DLLName = Split(IconName, ",")(0)
                 PickIndex = CInt(Split(IconName, ",")(1))
             Else
@@ -126,17 +126,17 @@ Public Class FormAssociations
                     ' (*.mp3)" gives "mp3". Every CheckBox in GroupBox1 must keep this pattern, or
                     ' Split throws here and in Load.
                     Dim ext As String = Split(Split(chk.Text, "(*.")(1), ")")(0)
-                    RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\" & "." & ext, "", "JaMP.Sound.File")
+                    RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "", "JaMP.Sound.File")
                 ElseIf chk.Checked = False Then
                     Dim ext As String = Split(Split(chk.Text, "(*.")(1), ")")(0)
-                    RegReader.RegistryModule.DeleteFromRegistry("SOFTWARE\Classes\" & "." & ext, "")
+                    RegReader.RegistryModule.DelValFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "")
                 End If
             End If
 
         Next
         ' Written after the loop, then SHCNE_ASSOCCHANGED makes the shell reload icons and verbs.
         ' This event takes SHCNF_IDLIST with both items zero.
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\" & "JaMP.Sound.File\DefaultIcon", "", IconName)
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "JaMP.Sound.File\DefaultIcon", "", IconName)
         SHChangeNotify(HChangeNotifyEventID.SHCNE_ASSOCCHANGED, HChangeNotifyFlags.SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
         Me.Close()
     End Sub
@@ -151,23 +151,23 @@ Public Class FormAssociations
 
         Dim exe As String = StringParsing.StringParsing.GetFileNameOnly(Application.ExecutablePath) & ".exe"
 
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\shell\open\command", "", Command)
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File", "", "JaMP Sound File")
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\open", "", "&Open")
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\shell\open\command", "", Command)
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File", "", "JaMP Sound File")
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\open", "", "&Open")
         ' Removing LegacyDisable keeps the verb visible in the shell menu.
-        RegReader.RegistryModule.DeleteFromRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\open", "LegacyDisable")
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\open\command", "", Command)
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\add", "", "&Add to JaMP's Playlist")
-        RegReader.RegistryModule.DeleteFromRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\add", "LegacyDisable")
+        RegReader.RegistryModule.DelValFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\open", "LegacyDisable")
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\open\command", "", Command)
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\add", "", "&Add to JaMP's Playlist")
+        RegReader.RegistryModule.DelValFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\add", "LegacyDisable")
         ' Same command as open, with a trailing |Add argument that marks the add verb.
-        RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File\shell\add\command", "", Command & " |Add")
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\add\command", "", Command & " |Add")
 
         IconName = ""
-        IconName = RegReader.RegistryModule.GetFromRegistry("SOFTWARE\Classes\JaMP.Sound.File\DefaultIcon", "")
+        IconName = RegReader.RegistryModule.GetFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\DefaultIcon", "")
         ' No stored icon, so store shell32.dll,116 and notify the shell once.
         If IconName = "" Then
             IconName = "shell32.dll,116"
-            RegReader.RegistryModule.SaveToRegistry("SOFTWARE\Classes\JaMP.Sound.File\DefaultIcon", "", IconName)
+            RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\DefaultIcon", "", IconName)
             SHChangeNotify(HChangeNotifyEventID.SHCNE_ASSOCCHANGED, HChangeNotifyFlags.SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
         End If
         DrawAssociatedIcon()
@@ -180,7 +180,7 @@ Public Class FormAssociations
 
                 ' A box is checked only if the extension's default value is exactly
                 ' "JaMP.Sound.File".
-                buf = RegReader.RegistryModule.GetFromRegistry("SOFTWARE\Classes\." & Split(Split(chk.Text, "(*.")(1), ")")(0), "")
+                buf = RegReader.RegistryModule.GetFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\." & Split(Split(chk.Text, "(*.")(1), ")")(0), "")
                 If buf = "JaMP.Sound.File" Then
                     chk.Checked = True
                 Else
@@ -196,8 +196,8 @@ Public Class FormAssociations
     End Sub
 
     Private Sub FormAssociations_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        ' Centres on Form1, e.g. Form1 at X=100 with width 600 and this form 280 wide gives X=260.
-        Me.Location = New Point(Form1.Location.X + (Form1.Size.Width / 2) - (Me.Width / 2), Form1.Location.Y + (Form1.Size.Height / 2) - (Me.Height / 2))
+        ' Centres on the window that opened it, e.g. Owner at X=100 with width 600 and this form 280 wide gives X=260.
+        Me.Location = New Point(Owner.Location.X + (Owner.Size.Width / 2) - (Me.Width / 2), Owner.Location.Y + (Owner.Size.Height / 2) - (Me.Height / 2))
     End Sub
 
 End Class

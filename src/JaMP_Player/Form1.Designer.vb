@@ -1,6 +1,19 @@
 Namespace JaMP_Player
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form1
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1190,5 +1203,114 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents buttonHide As System.Windows.Forms.Button
+    Friend WithEvents buttonSwitch As System.Windows.Forms.Button
+    Friend WithEvents buttonNext As System.Windows.Forms.Button
+    Friend WithEvents Progress As System.Windows.Forms.ProgressBar
+    Friend WithEvents AboutJaMPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents radioRepeat As System.Windows.Forms.RadioButton
+    Friend WithEvents radioShufle As System.Windows.Forms.RadioButton
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents radioLoop As System.Windows.Forms.RadioButton
+    Friend WithEvents Volume As System.Windows.Forms.TrackBar
+    Friend WithEvents buttonPrev As System.Windows.Forms.Button
+    Friend WithEvents buttonPause As System.Windows.Forms.Button
+    Friend WithEvents buttonFindNext As System.Windows.Forms.Button
+    Friend WithEvents buttonFind As System.Windows.Forms.Button
+    Friend WithEvents buttonClear As System.Windows.Forms.Button
+    Friend WithEvents buttonAdd As System.Windows.Forms.Button
+    Friend WithEvents AlwayOnTopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileAssociationsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Statusbar As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents Playlist As System.Windows.Forms.ListBox
+    Friend WithEvents menuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents PlaylistToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RemoveDuplicatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DuplicatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NonExistentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuSwitch As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents menuAdd As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddDirectoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents menuPlaylist As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RemoveSelectedItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSourceFolderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowFilePropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvertSelectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CopySelectedItemsToToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteSelectedItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents buttonSort As System.Windows.Forms.Button
+    Friend WithEvents TestiTimer As System.Windows.Forms.Timer
+    Friend WithEvents NotificationIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents NotificationMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TextBoxSearch As System.Windows.Forms.TextBox
+    Friend WithEvents GotoTimer As System.Windows.Forms.Timer
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents URLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label_eq60 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq170 As System.Windows.Forms.Label
+    Friend WithEvents VScrollBar_9 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_8 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_7 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_6 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_5 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_0 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_2 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_3 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar_4 As System.Windows.Forms.VScrollBar
+    Friend WithEvents Label_eq310 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq600 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq1000 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq3000 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq6000 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq12000 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq14000 As System.Windows.Forms.Label
+    Friend WithEvents Label_eq16000 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents GroupEQ As System.Windows.Forms.GroupBox
+    Friend WithEvents buttonSwitchEQ As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents buttonHideEQ As System.Windows.Forms.Button
+    Friend WithEvents GroupMC As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupPL As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents menuEQ As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenPlaylistFolderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkEnableEQ As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents comboSpeakers As System.Windows.Forms.ComboBox
+    Friend WithEvents TrackBar1 As System.Windows.Forms.TrackBar
+    Friend WithEvents EditPresetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+
 End Class
 End Namespace

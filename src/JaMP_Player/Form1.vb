@@ -39,6 +39,111 @@ Partial Public Class Form1
 #End Region
 #End Region
 
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Player = New BASSPlayer
+        PlayHistory = New PlayHist
+        RandomGen = New Random
+        Pl_ItemsLeftToShuffleFrom = New List(Of Integer)
+        AllSettings.LoadSettings(False, False)
+        NotificationIcon.Visible = True
+        TestiTimer.Enabled = True
+        ' The instance that VistaSecurity.RestartElevated started with admin rights associates the files.
+        If My.Application.CommandLineArgs.Contains(VistaSecurity.AssociateArgument) Then Associate(True)
+    End Sub
+
+    ''' <summary>
+    ''' Plays a playlist entry.
+    ''' </summary>
+    Public Sub PlayThis(ByVal PLEntry As String)
+        PlayForeign(StringParsing.RestoreFromPL(PLEntry))
+    End Sub
+    ''' <summary>
+    ''' Plays a file or stream and records it in the history, unless DontAddToHist.
+    ''' </summary>
+    Public Sub PlayForeign(ByVal FullPath As String, Optional ByVal DontAddToHist As Boolean = False)
+        Try
+            Player.SetURL(FullPath)
+            SongNameLoop()
+            If DontAddToHist = False Then PlayHistory.AddItemToHist(FullPath)
+        Catch
+            MsgBox("Could not open file: " & vbNewLine & FullPath)
+        End Try
+    End Sub
+
+    Private Sub buttonPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonPause.Click
+        PausePlayer()
+    End Sub
+    ''' <summary>
+    ''' Pauses a playing track and resumes a paused one.
+    ''' </summary>
+    Public Sub PausePlayer()
+        If Player.playState = BASSPlayer.PlayStateEnum.Paused Then
+            Player.Ctlcontrols_play()
+            buttonPause.Text = "Pause"
+        ElseIf Player.playState = BASSPlayer.PlayStateEnum.Playing Then
+            Player.Ctlcontrols_pause()
+            buttonPause.Text = "Play"
+        End If
+    End Sub
+
+    Private Sub Player_MediaEnded(ByVal sender As Object, ByVal e As EventArgs) Handles Player.MediaEnded
+        PlayNext()
+    End Sub
+
+    Private Sub TestiTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TestiTimer.Tick
+        Player.CheckIfStopped()
+    End Sub
+
+    Private Sub NotificationIcon_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles NotificationIcon.MouseClick
+        WindowState = FormWindowState.Normal
+        Activate()
+    End Sub
+
+    Private Sub buttonHideEQ_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonHideEQ.Click
+        If GroupEQ.Visible Then
+            GroupEQ.Visible = False
+            buttonHideEQ.Text = "Show"
+        Else
+            GroupEQ.Visible = True
+            buttonHideEQ.Text = "Hide"
+        End If
+    End Sub
+
+    Private Sub buttonSwitchEQ_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonSwitchEQ.Click
+        menuEQ.Show(buttonSwitchEQ, 0, buttonSwitchEQ.Height)
+    End Sub
+
+    Private Sub buttonAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonAdd.Click
+        menuAdd.Show(buttonAdd, 0, buttonAdd.Height)
+    End Sub
+
+    Private Sub AddFilesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddFilesToolStripMenuItem.Click
+        Dim Types As New List(Of String)
+        For i As Integer = 0 To SupportedFiles.Format.Count - 1
+            Types.Add(SupportedFiles.Format(i).FormatExtension)
+        Next
+        Dim Dialog As New OpenFileDialog
+        Dialog.Filter = "Supported files (" & Join(Types.ToArray, ";") & ")|" & Join(Types.ToArray, ";")
+        Dialog.Multiselect = True
+        If Dialog.ShowDialog = DialogResult.OK Then
+            Dim MyAdd As New AddFiles
+            MyAdd.AddItems(Dialog.FileNames, Playlist)
+        End If
+    End Sub
+
+    Private Sub AddDirectoryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddDirectoryToolStripMenuItem.Click
+        Dim Folder As String = JaMP.FileIO.BrowseForFolder(True, "Select the folder to add:")
+        If Folder <> "" Then
+            Dim MyAdd As New AddFiles
+            MyAdd.AddItems(Folder, Playlist)
+        End If
+    End Sub
+
+    Private Sub URLToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles URLToolStripMenuItem.Click
+        Dim URL As String = InputBox("Address of the stream:", "Add URL")
+        If URL <> "" Then Playlist.Items.Add(StringParsing.PrepareForPL(URL))
+    End Sub
+
     ''' <summary>
     ''' NowPlaying holds the stream tag for streams and the file name for files. Timer2 compares it
     ''' to detect tag changes.
@@ -129,7 +234,7 @@ Partial Public Class Form1
                 End If
             End If
         Else ' Not Vista
-            My.Forms.FormAssociations.ShowDialog()
+            My.Forms.FormAssociations.ShowDialog(Me)
         End If
     End Sub
     ' Procedure stores JaMP's capabilities into the registry
@@ -366,7 +471,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' If user presses F3, FindNext is executed. If the pressed key was a shortcut, SuppressKeyPress is activated
     ''' </summary>
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F3
                 FindNext()
@@ -604,6 +709,39 @@ Partial Public Class Form1
         GotoTimer.Enabled = False
         GotoString = ""
     End Sub
+
+    ''' <summary>
+    ''' Selects and shows the first entry from index Start whose file name matches Pattern (Like,
+    ''' regardless of case).
+    ''' </summary>
+    ''' <returns>True when an entry matched.</returns>
+    Private Function GotoLocation(ByVal Pattern As String, ByVal Start As Integer) As Boolean
+        For i As Integer = Start To Playlist.Items.Count - 1
+            If LCase(StringParsing.GetFileNameOnly(StringParsing.RestoreFromPL(Playlist.Items(i).ToString))) Like LCase(Pattern) Then
+                Playlist.SelectedItems.Clear()
+                Playlist.SetSelected(i, True)
+                Playlist.TopIndex = i
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+    ''' <summary>
+    ''' Looks TextBoxSearch's text up from the top; a text without "*" matches anywhere in the name.
+    ''' </summary>
+    Private Sub Find()
+        If TextBoxSearch.Text <> "" AndAlso Not GotoLocation(SearchPattern(), 0) Then MsgBox("Not found!", MsgBoxStyle.Exclamation)
+    End Sub
+    ''' <summary>
+    ''' Looks TextBoxSearch's text up from after the selection.
+    ''' </summary>
+    Private Sub FindNext()
+        If TextBoxSearch.Text <> "" AndAlso Not GotoLocation(SearchPattern(), Playlist.SelectedIndex + 1) Then MsgBox("Not found!", MsgBoxStyle.Exclamation)
+    End Sub
+    Private Function SearchPattern() As String
+        If StringParsing.Count(TextBoxSearch.Text, "*") = 0 Then Return "*" & TextBoxSearch.Text & "*"
+        Return TextBoxSearch.Text
+    End Function
 
     Private Sub TextBoxSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxSearch.KeyDown
         If (e.KeyCode = Keys.Enter) Then

@@ -1,0 +1,6 @@
+Module Launcher
+    <STAThread()> _
+    Sub Main()
+        JaMP.Start.Main()
+    End Sub
+End Module
