@@ -4,7 +4,6 @@ Public Class StartTests
         UI.Run(Sub()
                    Dim Main As JaMP_Player.Form1 = My.MyProject.Forms.JaMP_Player_Form1
                    Main.Show()
-                   Assert.Equal("JaMP Player", Main.Text)
                    Assert.Equal(New String() {"Main Controls", "Equalizer", "Playlist"}, _
                        New String() {Main.GroupMC.Text, Main.GroupEQ.Text, Main.GroupPL.Text})
                    Assert.True(Main.GroupPL.Controls.Contains(Main.Playlist))

@@ -62,27 +62,27 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' Runs Action and answers the first modal dialog it opens (MsgBox, InputBox, ShowDialog) with
-    ''' Result, after typing Input into the dialog's text box; returns the dialog's message, or
-    ''' Nothing when none opened.
+    ''' Runs Action and answers each modal dialog it opens (MsgBox, InputBox, ShowDialog): Act
+    ''' handles the dialog when given, else Input is typed into its text box and it closes with
+    ''' Result. Returns the last dialog's message (a form's title), or Nothing when none opened.
     ''' </summary>
-    Public Function Answer(ByVal Result As DialogResult, ByVal Action As Action, Optional ByVal Input As String = Nothing) As String
+    Public Function Answer(ByVal Result As DialogResult, ByVal Action As Action, Optional ByVal Input As String = Nothing, Optional ByVal Act As Action(Of Form) = Nothing) As String
         Dim Said As String = Nothing
-        Dim Known As New List(Of Form)
-        For Each Open As Form In Application.OpenForms
-            Known.Add(Open)
-        Next
+        Dim Known As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim Watch As New System.Windows.Forms.Timer
         Watch.Interval = 50
         AddHandler Watch.Tick, Sub()
                                    For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray
                                        If Open.Modal AndAlso Not Known.Contains(Open) Then
-                                           Watch.Stop()
+                                           Known.Add(Open)
                                            Dim Text As FieldInfo = Open.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                            Said = If(Text Is Nothing, Open.Text, CStr(Text.GetValue(Open)))
-                                           If Input IsNot Nothing Then Open.Controls.OfType(Of TextBox).First.Text = Input
-                                           Open.DialogResult = Result
-                                           Exit For
+                                           If Act IsNot Nothing Then
+                                               Act(Open)
+                                           Else
+                                               If Input IsNot Nothing Then Open.Controls.OfType(Of TextBox).First.Text = Input
+                                               Open.DialogResult = Result
+                                           End If
                                        End If
                                    Next
                                End Sub

@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Threading
 
 Namespace JaMP_Player
@@ -36,20 +37,31 @@ Public Class AddFiles
         Try
             Dim Entries As New List(Of Object)
             For Each Path As String In Paths
-                If IO.Directory.Exists(Path) Then
-                    Dim Files() As String = IO.Directory.GetFiles(Path, "*", IO.SearchOption.AllDirectories)
-                    Array.Sort(Files)
-                    For Each File As String In Files
-                        If IsWanted(File) Then Entries.Add(StringParsing.PrepareForPL(File))
-                    Next
-                ElseIf IsWanted(Path) Then
-                    Entries.Add(StringParsing.PrepareForPL(Path))
-                End If
+                AddPath(Path, Entries)
             Next
             List.Invoke(Sub() List.Items.AddRange(Entries.ToArray))
         Finally
             Interlocked.Decrement(AddingFiles)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds a wanted file, or a folder's files and then its subfolders, each in name order; paths
+    ''' are joined with "\" as StringParsing splits them.
+    ''' </summary>
+    Private Sub AddPath(ByVal Path As String, ByVal Entries As List(Of Object))
+        If IO.Directory.Exists(Path) Then
+            Dim Folder As String = Path.TrimEnd("\"c) & "\"
+            Dim Files() As String = IO.Directory.GetFiles(Path)
+            Dim Folders() As String = IO.Directory.GetDirectories(Path)
+            Array.Sort(Files)
+            Array.Sort(Folders)
+            For Each Item As String In Files.Concat(Folders)
+                AddPath(Folder & IO.Path.GetFileName(Item), Entries)
+            Next
+        ElseIf IsWanted(Path) Then
+            Entries.Add(StringParsing.PrepareForPL(Path))
+        End If
     End Sub
 
     ''' <summary>
