@@ -29,6 +29,11 @@ Friend Module UI
                 Worker.IsBackground = True
                 Worker.Start()
                 Ready.WaitOne()
+                ' Ends the message loop before the runner exits, instead of aborting it mid-paint.
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                    Pump.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                                    Worker.Join(2000)
+                                                                End Sub
             End If
         End SyncLock
         Dim Failure As Exception = Nothing
