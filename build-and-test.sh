@@ -10,4 +10,4 @@ dotnet build tests/Tests.vbproj -c Release
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 HOME=$(mktemp -d) PATH="$PWD/stubs:$PATH" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" \
     mono "$runner" \
-    tests/bin/Release/Tests.dll -noappdomain
+    tests/bin/Release/Tests.dll -noappdomain "$@"

@@ -275,7 +275,9 @@ Public Class PlayerTests
                    Main.buttonSort.PerformClick()
                    Assert.Equal("a", Main.Playlist.Items(0).ToString.Substring(0, 1))
                    Assert.Equal("c", Main.Playlist.Items(3).ToString.Substring(0, 1))
-                   Assert.Equal("All 1 duplicates removed from playlist!", UI.Answer(DialogResult.Yes, Sub() Main.DuplicatesToolStripMenuItem.PerformClick()))
+                   Dim Said As String = Nothing
+                   UI.Answer(DialogResult.Yes, Sub() Said = UI.Answer(DialogResult.OK, Sub() Main.DuplicatesToolStripMenuItem.PerformClick()))
+                   Assert.Equal("All 1 duplicates removed from playlist!", Said)
                    Assert.Equal(3, Main.Playlist.Items.Count)
                End Sub)
     End Sub
@@ -334,13 +336,15 @@ Public Class PlayerTests
         UI.Run(Sub()
                    Dim Main = Shown()
                    Fill(Main)
+                   AllSettings.AdvancedSettings.CheckBox_RestrictFileTypes = True
+                   AllSettings.AdvancedSettings.TextBox_SearchCriteria = "mp3;wav"
                    Dim Folder As String = UI.TestFolder("p17")
                    UI.MakeWav(Folder, "b.wav", 1)
                    IO.File.WriteAllText(Folder & "\cover.jpg", "")
                    IO.Directory.CreateDirectory(Folder & "\sub")
                    UI.MakeWav(Folder & "\sub", "a.wav", 1)
                    UI.Answer(DialogResult.OK, Sub() Main.AddFilesToolStripMenuItem.PerformClick(), Act:=Sub(Dialog)
-                                                                                                          Dialog.Controls.OfType(Of ComboBox).ElementAt(1).Text = Folder & "\sub\a.wav"
+                                                                                                          Dialog.Controls.OfType(Of ComboBox).ElementAt(1).Text = Folder.Replace("\", "/") & "/sub/a.wav"
                                                                                                           Dialog.Controls.OfType(Of Button).First(Function(B) B.Text = "Open").PerformClick()
                                                                                                       End Sub)
                    Assert.True(UI.WaitFor(Function() Main.Playlist.Items.Count = 1))
@@ -352,7 +356,7 @@ Public Class PlayerTests
                                                                                                           End Sub)
                    Assert.True(UI.WaitFor(Function() Main.Playlist.Items.Count = 3))
                    Assert.Equal(New String() {Folder & "\sub\a.wav", Folder & "\b.wav", Folder & "\sub\a.wav"}, _
-                       Main.Playlist.Items.Cast(Of Object).Select(Function(Entry) StringParsing.RestoreFromPL(Entry)).ToArray)
+                       Main.Playlist.Items.Cast(Of Object).Select(Function(Entry) StringParsing.RestoreFromPL(Entry).Replace("/", "\")).ToArray)
                End Sub)
     End Sub
 

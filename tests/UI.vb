@@ -66,10 +66,16 @@ Friend Module UI
         WaitFor(Function() False, Milliseconds)
     End Sub
 
+    'Dialogs answered by a running Answer, which nested calls leave alone
+    Private ReadOnly Answered As New List(Of Form)
+
     ''' <summary>
-    ''' Runs Action and answers each modal dialog it opens (MsgBox, InputBox, ShowDialog): Act
+    ''' Runs Action and answers the first modal dialog it opens (MsgBox, InputBox, ShowDialog): Act
     ''' handles the dialog when given, else Input is typed into its text box and it closes with
-    ''' Result. Returns the last dialog's message (a form's title), or Nothing when none opened.
+    ''' Result. Returns the dialog's message (a form's title), or Nothing when none opened. A file
+    ''' dialog gets Input as its file name (OK presses its Open or Save button) and its message is
+    ''' "title: filter"; a folder dialog gets Input as its folder. A dialog already answered is left
+    ''' alone, so nested calls answer successive dialogs.
     ''' </summary>
     Public Function Answer(ByVal Result As DialogResult, ByVal Action As Action, Optional ByVal Input As String = Nothing, Optional ByVal Act As Action(Of Form) = Nothing) As String
         Dim Said As String = Nothing
@@ -78,16 +84,26 @@ Friend Module UI
         Watch.Interval = 50
         AddHandler Watch.Tick, Sub()
                                    For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                       If Open.Modal AndAlso Not Known.Contains(Open) Then
-                                           Known.Add(Open)
+                                       If Open.Modal AndAlso Not Known.Contains(Open) AndAlso Not Answered.Contains(Open) Then
+                                           Watch.Stop()
+                                           Answered.Add(Open)
                                            Dim Text As FieldInfo = Open.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                                            Said = If(Text Is Nothing, Open.Text, CStr(Text.GetValue(Open)))
-                                           If Act IsNot Nothing Then
-                                               Act(Open)
-                                           Else
-                                               If Input IsNot Nothing Then Open.Controls.OfType(Of TextBox).First.Text = Input
-                                               Open.DialogResult = Result
+                                           If Act IsNot Nothing Then Act(Open) : Exit For
+                                           ' Mono's file and folder dialogs are forms that keep their dialog in "owner".
+                                           Dim Owner As FieldInfo = Open.GetType.GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                           Dim Dialog As Object = If(Owner Is Nothing, Nothing, Owner.GetValue(Open))
+                                           If TypeOf Dialog Is FileDialog Then
+                                               Said &= ": " & CType(Dialog, FileDialog).Filter
+                                               If Input IsNot Nothing Then Open.Controls.OfType(Of ComboBox).First(Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown).Text = Input
+                                               If Result = DialogResult.OK Then Open.AcceptButton.PerformClick() : Exit For
+                                           ElseIf TypeOf Dialog Is FolderBrowserDialog Then
+                                               If Input IsNot Nothing Then CType(Dialog, FolderBrowserDialog).SelectedPath = Input
+                                           ElseIf Input IsNot Nothing Then
+                                               Open.Controls.OfType(Of TextBox).First.Text = Input
                                            End If
+                                           Open.DialogResult = Result
+                                           Exit For
                                        End If
                                    Next
                                End Sub
@@ -96,6 +112,7 @@ Friend Module UI
             Action()
         Finally
             Watch.Stop()
+            Answered.RemoveAll(Function(Open) Not Known.Contains(Open))
         End Try
         Return Said
     End Function

@@ -90,7 +90,7 @@ Partial Public Class Form1
             ' Lists the .lst files in the Playlists folder beside the program; Count is the menu
             ' index of the item just added. A failure here leaves the menu partly filled, and it
             ' is still shown.
-            Dim MyFiles() As String = IO.Directory.GetFiles(Application.StartupPath & "\Playlists\", "*.lst", IO.SearchOption.TopDirectoryOnly)
+            Dim MyFiles() As String = Array.ConvertAll(IO.Directory.GetFiles(Application.StartupPath & "\Playlists\", "*.lst", IO.SearchOption.TopDirectoryOnly), Function(Found) Found.Replace("/", "\"))
             For Each SingleFile As String In MyFiles
                 menuSwitch.Items.Add(StringParsing.GetFileNameOnly(SingleFile))
                 menuSwitch.Items(Count).Tag = SingleFile
@@ -106,7 +106,7 @@ Partial Public Class Form1
                     ' errors only lose the picture.
                     Dim mymygifs() As String = IO.Directory.GetFiles(Application.StartupPath & "\Playlists\", StringParsing.GetFileNameOnly(SingleFile) & "*.gif", IO.SearchOption.TopDirectoryOnly)
                     For Each GifPic As String In mymygifs
-                        menuSwitch.Items(Count).Image = Image.FromFile(GifPic)
+                        menuSwitch.Items(Count).Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(GifPic)))
                         Exit For
                     Next
                 Catch
@@ -474,11 +474,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub RemoveSelectedItemsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedItemsToolStripMenuItem.Click
-        ' Removing SelectedItem moves the selection on to the next selected entry, so the loop
-        ' runs until none remain.
-        While Playlist.SelectedItems.Count > 0
-            Playlist.Items.Remove(Playlist.SelectedItem)
-        End While
+        ' Removes from the highest selected index down so the remaining selected indices stay
+        ' valid.
+        For i As Integer = Playlist.SelectedIndices.Count - 1 To 0 Step -1
+            Playlist.Items.RemoveAt(Playlist.SelectedIndices(i))
+        Next
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
@@ -565,9 +565,9 @@ Partial Public Class Form1
                 Playlist.SelectedItem = inmod
             End If
         ElseIf e.KeyCode = Keys.Delete Then
-            While Playlist.SelectedItems.Count > 0
-                Playlist.Items.Remove(Playlist.SelectedItem)
-            End While
+            For i As Integer = Playlist.SelectedIndices.Count - 1 To 0 Step -1
+                Playlist.Items.RemoveAt(Playlist.SelectedIndices(i))
+            Next
         End If
     End Sub
 

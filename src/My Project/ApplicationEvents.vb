@@ -8,8 +8,14 @@ Namespace My
         Public ReadOnly Property FullCommandLine() As String
             Get
                 If CommandLineArgs.Count = 0 Then Return ""
-                If CommandLineArgs.Count > 1 Then Return CommandLineArgs(0) & CommandLineArgs(1)
-                Return CommandLineArgs(0) & "|Play"
+                ' The arguments of an unquoted path with spaces are joined again.
+                Dim Args As New List(Of String)(CommandLineArgs)
+                Dim Verb As String = "|Play"
+                If Args(Args.Count - 1) = "|Add" Then
+                    Verb = "|Add"
+                    Args.RemoveAt(Args.Count - 1)
+                End If
+                Return Join(Args.ToArray, " ") & Verb
             End Get
         End Property
 
