@@ -26,9 +26,17 @@ Public Module AllSettings
     'Bounds of JaMP's window in the normal state
     Private NormalBounds As Rectangle = Rectangle.Empty
 
+    Private Function Read(ByVal Name As String) As String
+        Return RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, Name)
+    End Function
+
+    Private Sub Store(ByVal Name As String, ByVal Value As String)
+        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, Name, Value)
+    End Sub
+
     Private Function GetSetting(ByVal Name As String, ByVal DefaultValue As String, ByVal UseDefaults As Boolean) As String
         Dim Value As String = ""
-        If Not UseDefaults Then Value = RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, Name)
+        If Not UseDefaults Then Value = Read(Name)
         If Value = "" Then Value = DefaultValue
         Return Value
     End Function
@@ -66,26 +74,26 @@ Public Module AllSettings
             AdvancedSettings.TextBox_SearchCriteria = .TextBox_SearchCriteria.Text
             AdvancedSettings.CheckBox_RestrictFileTypes = .CheckBox_RestrictFileTypes.Checked
         End With
-        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "EnableMouseControl", AdvancedSettings.CheckBox_EnableMouseControl.ToString)
-        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "MinDistanceFromSide", AdvancedSettings.TextBox_MinDistanceFromSide.ToString)
-        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "TapTimeInterval", AdvancedSettings.TextBox_TapTimeInterval.ToString)
-        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "SearchCriteria", AdvancedSettings.TextBox_SearchCriteria)
-        RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "RestrictFileTypes", AdvancedSettings.CheckBox_RestrictFileTypes.ToString)
+        Store("EnableMouseControl", AdvancedSettings.CheckBox_EnableMouseControl.ToString)
+        Store("MinDistanceFromSide", AdvancedSettings.TextBox_MinDistanceFromSide.ToString)
+        Store("TapTimeInterval", AdvancedSettings.TextBox_TapTimeInterval.ToString)
+        Store("SearchCriteria", AdvancedSettings.TextBox_SearchCriteria)
+        Store("RestrictFileTypes", AdvancedSettings.CheckBox_RestrictFileTypes.ToString)
     End Sub
 
     ''' <summary>
     ''' Restores JaMP's window position and size, and hides its playlist if it was hidden.
     ''' </summary>
     Public Sub LoadSizes()
-        Dim Left As String = RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Left")
+        Dim Left As String = Read("Left")
         With My.Forms.JaMP_Form1
             If Left <> "" Then
                 .Bounds = New Rectangle(CInt(Left), _
-                    CInt(RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Top")), _
-                    CInt(RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Width")), _
-                    CInt(RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Height")))
+                    CInt(Read("Top")), _
+                    CInt(Read("Width")), _
+                    CInt(Read("Height")))
             End If
-            If RegistryModule.GetFromRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "PlaylistHidden") = "True" Then .HidePL()
+            If Read("PlaylistHidden") = "True" Then .HidePL()
             NormalBounds = .Bounds
         End With
     End Sub
@@ -97,13 +105,13 @@ Public Module AllSettings
         UpdateWindowState()
         With My.Forms.JaMP_Form1
             If Not NormalBounds.IsEmpty Then
-                RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Left", NormalBounds.Left.ToString)
-                RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Top", NormalBounds.Top.ToString)
-                RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Width", NormalBounds.Width.ToString)
-                RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "Height", NormalBounds.Height.ToString)
+                Store("Left", NormalBounds.Left.ToString)
+                Store("Top", NormalBounds.Top.ToString)
+                Store("Width", NormalBounds.Width.ToString)
+                Store("Height", NormalBounds.Height.ToString)
             End If
             ' As in buttonHide_Click, a minimum height of 180 or less means the playlist is hidden.
-            RegistryModule.SaveToRegistry(RegistryModule.HKEYEnum.HKEY_CURRENT_USER, SettingsPath, "PlaylistHidden", (Not .MinimumSize.Height > 180).ToString)
+            Store("PlaylistHidden", (Not .MinimumSize.Height > 180).ToString)
         End With
     End Sub
 
