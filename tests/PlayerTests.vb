@@ -71,6 +71,10 @@ Public Class PlayerTests
                    Main.buttonPause.PerformClick()
                    Assert.Equal("Pause", Main.buttonPause.Text)
                    Assert.True(UI.WaitFor(Function() Main.Text.Contains("song")))
+                   Main.buttonPause.PerformClick()
+                   Main.buttonNext.PerformClick()
+                   Assert.Equal(BASSPlayer.PlayStateEnum.Playing, Player(Main).playState)
+                   Assert.Equal("Pause", Main.buttonPause.Text)
                End Sub)
     End Sub
 
@@ -89,9 +93,15 @@ Public Class PlayerTests
     <Fact>
     Public Sub P5_LoopWrapsAtBothEndsAndRepeatRestartsTheTrack()
         UI.Run(Sub()
+                   My.MyProject.Forms.JaMP_Player_Form1.Dispose()
                    Dim Main = Shown()
                    Dim Folder As String = UI.TestFolder("p5")
                    Fill(Main, UI.MakeWav(Folder, "a.wav", 5), UI.MakeWav(Folder, "b.wav", 5), UI.MakeWav(Folder, "c.wav", 5))
+                   Main.radioRepeat.Checked = True
+                   Main.buttonNext.PerformClick()
+                   Main.buttonPrev.PerformClick()
+                   Assert.Equal(BASSPlayer.PlayStateEnum.Stopped, Player(Main).playState)
+                   Main.radioLoop.Checked = True
                    Main.Playlist.SetSelected(2, True)
                    Main.buttonNext.PerformClick()
                    Assert.Equal(0, Main.Playlist.SelectedIndex)
@@ -236,6 +246,19 @@ Public Class PlayerTests
                    Dim Main = Shown()
                    Dim Folder As String = UI.TestFolder("p12")
                    Fill(Main, UI.MakeWav(Folder, "a.wav", 5), UI.MakeWav(Folder, "b.wav", 5), UI.MakeWav(Folder, "c.wav", 5), UI.MakeWav(Folder, "d.wav", 5))
+                   Main.Playlist.SetSelected(2, True)
+                   Main.Playlist.SetSelected(3, True)
+                   Press(Main, Keys.PageUp)
+                   Assert.Equal("acdb", Names(Main))
+                   Assert.Equal(New Integer() {1, 2}, Selected(Main))
+                   Press(Main, Keys.PageUp)
+                   Assert.Equal("cdab", Names(Main))
+                   Assert.Equal(New Integer() {0, 1}, Selected(Main))
+                   Press(Main, Keys.PageDown)
+                   Press(Main, Keys.PageDown)
+                   Assert.Equal("abcd", Names(Main))
+                   Assert.Equal(New Integer() {2, 3}, Selected(Main))
+                   Main.Playlist.SelectedItems.Clear()
                    Main.Playlist.SetSelected(1, True)
                    Main.Playlist.SetSelected(2, True)
                    Press(Main, Keys.PageDown)
@@ -348,6 +371,10 @@ Public Class PlayerTests
                                                                                                           Dialog.Controls.OfType(Of Button).First(Function(B) B.Text = "Open").PerformClick()
                                                                                                       End Sub)
                    Assert.True(UI.WaitFor(Function() Main.Playlist.Items.Count = 1))
+                   Assert.StartsWith("a ", Main.Playlist.Items(0).ToString)
+                   UI.Invoke(Main, "Playlist_KeyPress", Main.Playlist, New KeyPressEventArgs("a"c))
+                   Assert.Equal(0, Main.Playlist.SelectedIndex)
+                   Main.GotoString = ""
                    UI.Answer(DialogResult.OK, Sub() Main.AddDirectoryToolStripMenuItem.PerformClick(), Act:=Sub(Dialog)
                                                                                                               Dim Tree As TreeView = Dialog.Controls.OfType(Of TreeView).First
                                                                                                               Dim Browser As FolderBrowserDialog = Tree.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).First(Function(F) F.FieldType Is GetType(FolderBrowserDialog)).GetValue(Tree)
@@ -356,7 +383,7 @@ Public Class PlayerTests
                                                                                                           End Sub)
                    Assert.True(UI.WaitFor(Function() Main.Playlist.Items.Count = 3))
                    Assert.Equal(New String() {Folder & "\sub\a.wav", Folder & "\b.wav", Folder & "\sub\a.wav"}, _
-                       Main.Playlist.Items.Cast(Of Object).Select(Function(Entry) StringParsing.RestoreFromPL(Entry).Replace("/", "\")).ToArray)
+                       Main.Playlist.Items.Cast(Of Object).Select(Function(Entry) StringParsing.RestoreFromPL(Entry)).ToArray)
                End Sub)
     End Sub
 

@@ -616,7 +616,7 @@ Partial Public Class Form1
                 If Temp = 0 Then
                     Playlist.SetSelected(Playlist.Items.Count - 1, True)
                 Else
-                    Playlist.SetSelected(Temp - 1, True)
+                    Playlist.SetSelected(Math.Max(Temp - 1, 0), True)
                 End If
                 Call PlayThis(Playlist.SelectedItem)
             End If

@@ -24,7 +24,8 @@ Public Class AddFiles
     End Sub
 
     ''' <summary>
-    ''' Adds chosen files; a folder among them is walked with its subfolders.
+    ''' Adds chosen files; a folder among them is walked with its subfolders. Paths given with "/"
+    ''' (Mono's dialogs and drag and drop) are added with "\".
     ''' </summary>
     Public Sub AddItems(ByVal Paths() As String, ByVal List As ListBox)
         Interlocked.Increment(AddingFiles)
@@ -37,7 +38,7 @@ Public Class AddFiles
         Try
             Dim Entries As New List(Of Object)
             For Each Path As String In Paths
-                AddPath(Path, Entries)
+                AddPath(Path.Replace("/", "\"), Entries)
             Next
             List.Invoke(Sub() List.Items.AddRange(Entries.ToArray))
         Finally

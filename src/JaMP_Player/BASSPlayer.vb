@@ -40,9 +40,10 @@ Public Class BASSPlayer
     End Function
 
     ''' <summary>
-    ''' Opens and plays a file, or a stream for "*://*"; throws when it can't.
+    ''' Opens and plays a file, or a stream for "*://*".
     ''' </summary>
-    Public Sub SetURL(ByVal NewURL As String)
+    ''' <returns>False when it can't.</returns>
+    Public Function SetURL(ByVal NewURL As String) As Boolean
         If Channel <> 0 Then Bass.BASS_StreamFree(Channel)
         Dim IsStream As Boolean = NewURL Like "*://*"
         If IsStream Then
@@ -52,14 +53,15 @@ Public Class BASSPlayer
         End If
         If Channel = 0 OrElse Not Bass.BASS_ChannelPlay(Channel, True) Then
             playState = PlayStateEnum.Stopped
-            Throw New Exception("Could not open " & NewURL & " (" & Bass.BASS_ErrorGetCode().ToString & ")")
+            Return False
         End If
         URL = NewURL
         currentMedia = New MediaFile
         currentMedia.isInternetStream = IsStream
         currentMedia.BYTEduration = Bass.BASS_ChannelGetLength(Channel)
         playState = PlayStateEnum.Playing
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' The stream's title tag, or its URL when it has none.

@@ -61,13 +61,12 @@ Partial Public Class Form1
     ''' Plays a file or stream and records it in the history, unless DontAddToHist.
     ''' </summary>
     Public Sub PlayForeign(ByVal FullPath As String, Optional ByVal DontAddToHist As Boolean = False)
-        Try
-            Player.SetURL(FullPath)
+        If Player.SetURL(FullPath) Then
             SongNameLoop()
             If DontAddToHist = False Then PlayHistory.AddItemToHist(FullPath)
-        Catch
+        Else
             MsgBox("Could not open file: " & vbNewLine & FullPath)
-        End Try
+        End If
     End Sub
 
     Private Sub buttonPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonPause.Click
@@ -157,6 +156,7 @@ Partial Public Class Form1
         ' The surrounding spaces and "::" separate one pass of the title from the next while it
         ' scrolls.
         Text = "    " & NowPlaying & "    ::"
+        buttonPause.Text = "Pause"
         Timer2.Enabled = True
     End Sub
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer2.Tick
@@ -512,6 +512,8 @@ Partial Public Class Form1
         Dim Step_ As Integer
         Dim Start As Integer
         Dim Endt As Integer
+        ' Read once: under Mono, RemoveAt does not carry the other entries' selection along.
+        Dim Selected As New ArrayList(Playlist.SelectedIndices)
         If Direction = DirectionEnum.Up Then
             Step_ = -1
             Start = 0
@@ -534,13 +536,16 @@ Partial Public Class Form1
         ' lowest. Each item therefore steps into the slot its neighbour just left. Selected 3 and
         ' 4 moving up become 2 and 3.
         For i As Integer = Start To Endt Step -Step_
-            Dim CurrentItemNumber As Integer = Playlist.SelectedIndices(i)
+            Dim CurrentItemNumber As Integer = Selected(i)
             Dim CurrentItem As Object = Playlist.Items(CurrentItemNumber)
             Playlist.Items.RemoveAt(CurrentItemNumber)
             Playlist.Items.Insert(CurrentItemNumber + Step_, CurrentItem)
-            ' RemoveAt drops the item's selection, so the moved item is selected again at its new
-            ' position. This keeps the selection on the moved block for the next key press.
-            Playlist.SelectedItems.Add(Playlist.Items(CurrentItemNumber + Step_))
+        Next
+        ' RemoveAt drops the items' selection, so the moved block is selected again at its new
+        ' position for the next key press.
+        Playlist.SelectedItems.Clear()
+        For Each CurrentItemNumber As Integer In Selected
+            Playlist.SetSelected(CurrentItemNumber + Step_, True)
         Next
     End Sub
 
