@@ -291,25 +291,29 @@ Public Class JaMPTests
         End Sub)
     End Sub
 
-    ''' <summary>Exit ends the process, so a second runner clicks it while this one watches.</summary>
+    ''' <summary>A second runner clicks Exit while this one watches, so that ending its process ends no run.</summary>
     <Fact>
-    Public Sub J8_ExitEndsTheProgram()
+    Public Sub J8_ExitClosesTheWindowAndSavesThePlaylist()
+        Dim DefaultPL = IO.Path.Combine(Application.StartupPath, "DefaultPL.lst")
         If Environment.GetEnvironmentVariable("JAMP_EXIT") = "1" Then
             UI.Run(Sub()
-                Console.WriteLine("Clicking Exit")
-                Jamp().ExitToolStripMenuItem.PerformClick()
+                Dim F = Jamp()
+                Fill(F, Wavs(UI.TestFolder("j8"), "a"))
+                F.ExitToolStripMenuItem.PerformClick()
+                Console.WriteLine("Closed: " & F.IsDisposed)
             End Sub)
             Return
         End If
-        Dim Start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noappdomain -method JaMPTests.J8_ExitEndsTheProgram", Environment.GetCommandLineArgs()(0), GetType(JaMPTests).Assembly.Location))
+        Dim Start As New ProcessStartInfo("mono", String.Format("""{0}"" ""{1}"" -noappdomain -method JaMPTests.J8_ExitClosesTheWindowAndSavesThePlaylist", Environment.GetCommandLineArgs()(0), GetType(JaMPTests).Assembly.Location))
         Start.UseShellExecute = False
         Start.RedirectStandardOutput = True
         Start.EnvironmentVariables("JAMP_EXIT") = "1"
         Using Child = Process.Start(Start)
             Dim Out = Child.StandardOutput.ReadToEndAsync
             If Not Child.WaitForExit(60000) Then Child.Kill()
-            Assert.Contains("Clicking Exit", Out.Result)
-            Assert.DoesNotContain("Finished:", Out.Result)
+            Assert.Contains("Closed: True", Out.Result)
+            Assert.EndsWith("j8\a.wav", IO.File.ReadAllLines(DefaultPL).Single)
+            IO.File.Delete(DefaultPL)
             Assert.Equal(0, Child.ExitCode)
         End Using
     End Sub
@@ -684,12 +688,13 @@ Public Class AssociationTests
             Form.CheckBox2.Checked = True
             Assert.Contains("SHChangeNotify: event 0x8000000", JaMPTests.Printed(AddressOf Form.buttonOK.PerformClick, "SHChangeNotify"))
             Assert.True(Form.IsDisposed)
-            Assert.Equal({"", "JaMP.Sound.File", "", "", "shell32.dll,116"}, Stored())
+            ' Other.File's types stay its own.
+            Assert.Equal({"", "JaMP.Sound.File", "Other.File", "Other.File", "shell32.dll,116"}, Stored())
             Form = My.MyProject.Forms.FormAssociations
             Form.Show(Main)
             Form.CheckBox1.Checked = True
             Form.buttonCancel.PerformClick()
-            Assert.Equal({"", "JaMP.Sound.File", "", "", "shell32.dll,116"}, Stored())
+            Assert.Equal({"", "JaMP.Sound.File", "Other.File", "Other.File", "shell32.dll,116"}, Stored())
         End Sub)
     End Sub
 End Class

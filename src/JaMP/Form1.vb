@@ -84,6 +84,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub GetPlaylistList()
+        For Each Item As ToolStripItem In menuSwitch.Items
+            If Item.Image IsNot Nothing Then Item.Image.Dispose()
+        Next
         menuSwitch.Items.Clear()
         Try
             Dim Count As Short = 0
@@ -97,7 +100,7 @@ Partial Public Class Form1
 
                 'Check to see if the currently opened playlist exists so it gets checked
                 If SingleFile = CurrentPlaylist Then
-                    menuSwitch.Items(Count).Select()
+                    CType(menuSwitch.Items(Count), ToolStripMenuItem).Checked = True
                 End If
 
                 'Load the playlist picture if it exists
@@ -182,7 +185,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        End
+        Me.Close()
     End Sub
 
 
@@ -749,12 +752,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DeleteSelectedItemsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSelectedItemsToolStripMenuItem.Click
-        ' Files go to the Recycle Bin. Entries stay in the list during the loop so SelectedIndices
-        ' stays valid; RemoveNonExistentFromPL then drops, without a message, the entries whose
-        ' files are gone.
+        ' Files go to the Recycle Bin; a cancelled dialog skips that file. Entries stay in the list
+        ' during the loop so SelectedIndices stays valid; RemoveNonExistentFromPL then drops,
+        ' without a message, the entries whose files are gone.
         For Each item As Integer In Playlist.SelectedIndices
             Dim spore As String = StringParsing.RestoreFromPL(Playlist.Items.Item(item))
-            My.Computer.FileSystem.DeleteFile(spore, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+            My.Computer.FileSystem.DeleteFile(spore, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
         Next
         RemoveNonExistentFromPL(False)
     End Sub

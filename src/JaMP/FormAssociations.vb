@@ -27,6 +27,7 @@ Public Class FormAssociations
     Private Declare Unicode Function SHChangeIconDialogW Lib "shell32" Alias "PickIconDlg" (ByVal hOwner As IntPtr, ByVal szFilename As String, ByVal Reserved As Integer, ByRef lpIconIndex As Integer) As Integer
     Private Declare Ansi Function SHChangeIconDialogA Lib "shell32" Alias "PickIconDlg" (ByVal hOwner As IntPtr, ByVal szFilename As String, ByVal Reserved As Integer, ByRef lpIconIndex As Integer) As Integer
     Private Declare Function ExtractIconEx Lib "shell32.dll" Alias "ExtractIconExA" (ByVal lpszFile As String, ByVal nIconIndex As Integer, ByRef phiconLarge As IntPtr, ByRef phiconSmall As IntPtr, ByVal nIcons As Integer) As Integer
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     Private Sub BrowseForIcon()
         Dim DLLName As String
         Dim Ret As Integer
@@ -67,10 +68,12 @@ Public Class FormAssociations
         If pLage.Equals(IntPtr.Zero) = False Then
             Dim ic As Icon = Icon.FromHandle(pLage)
             PictureBox1.Image = ic.ToBitmap
+            DestroyIcon(pLage)
         End If
         If pSmal.Equals(IntPtr.Zero) = False Then
             Dim ic As Icon = Icon.FromHandle(pSmal)
             PictureBox2.Image = ic.ToBitmap
+            DestroyIcon(pSmal)
         End If
     End Sub
 
@@ -129,7 +132,8 @@ Public Class FormAssociations
                     RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "", "JaMP.Sound.File")
                 ElseIf chk.Checked = False Then
                     Dim ext As String = Split(Split(chk.Text, "(*.")(1), ")")(0)
-                    RegReader.RegistryModule.DelValFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "")
+                    ' Only a type associated with JaMP is removed; another program's stays.
+                    If RegReader.RegistryModule.GetFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "") = "JaMP.Sound.File" Then RegReader.RegistryModule.DelValFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\" & "." & ext, "")
                 End If
             End If
 
@@ -151,7 +155,7 @@ Public Class FormAssociations
 
         Dim exe As String = StringParsing.StringParsing.GetFileNameOnly(Application.ExecutablePath) & ".exe"
 
-        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\shell\open\command", "", Command)
+        RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\Applications\" & exe & "\shell\open\command", "", Command)
         RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File", "", "JaMP Sound File")
         RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\open", "", "&Open")
         ' Removing LegacyDisable keeps the verb visible in the shell menu.

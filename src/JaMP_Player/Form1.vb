@@ -599,9 +599,9 @@ Partial Public Class Form1
             Next i
             Pl_Item_CountFromLastRound = Playlist.Items.Count
         End If
-        ' NextDouble is below 1, so the result always lies in 0..Count-1. With 5 left, a value in
-        ' [0, 4) rounds to 0..4; with 1 left it is always 0.
-        Dim ChosenItemIndexInList As Integer = Math.Round(RandomGen.NextDouble * (Pl_ItemsLeftToShuffleFrom.Count - 1), 0)
+        ' NextDouble is below 1, so the result always lies in 0..Count-1, each equally likely;
+        ' with 1 left it is always 0.
+        Dim ChosenItemIndexInList As Integer = Int(RandomGen.NextDouble * Pl_ItemsLeftToShuffleFrom.Count)
         Dim ChosenItemIndex As Integer = Pl_ItemsLeftToShuffleFrom(ChosenItemIndexInList)
         Pl_ItemsLeftToShuffleFrom.RemoveAt(ChosenItemIndexInList)
         Playlist.SetSelected(ChosenItemIndex, True)

@@ -21,7 +21,7 @@ Namespace My
             Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(SourceFileName, DestinationFileName, ShowUI, OnUserCancel)
         End Sub
 
-        Public Sub DeleteFile(ByVal File As String, ByVal ShowUI As Microsoft.VisualBasic.FileIO.UIOption, ByVal Recycle As Microsoft.VisualBasic.FileIO.RecycleOption)
+        Public Sub DeleteFile(ByVal File As String, ByVal ShowUI As Microsoft.VisualBasic.FileIO.UIOption, ByVal Recycle As Microsoft.VisualBasic.FileIO.RecycleOption, ByVal OnUserCancel As Microsoft.VisualBasic.FileIO.UICancelOption)
             If Recycle = Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin Then
                 Dim Trash As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Trash", "files")
                 Dim Recycled As String = IO.Path.Combine(Trash, StringParsing.GetFileNameWithExtension(File))
@@ -29,7 +29,7 @@ Namespace My
                 If IO.File.Exists(Recycled) Then IO.File.Delete(Recycled)
                 IO.File.Move(File, Recycled)
             Else
-                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(File, ShowUI, Recycle)
+                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(File, ShowUI, Recycle, OnUserCancel)
             End If
         End Sub
     End Class

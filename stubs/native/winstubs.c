@@ -119,6 +119,13 @@ unsigned int ExtractIconExA(const char *file, int index, void **large,
     return 0;
 }
 
+/* Frees an icon; ExtractIconExA gives none to free. */
+int DestroyIcon(void *icon)
+{
+    (void)icon;
+    return 1;
+}
+
 void SHChangeNotify(int eventId, unsigned int flags, void *item1, void *item2)
 {
     (void)item1;

@@ -47,6 +47,7 @@ Module RegistryModule
 
             ' Non-string values such as a DWORD come back as their text form through CStr.
             returnvar = CStr(MyKey.GetValue(ValueName, ""))   'retrieve value
+            MyKey.Close()
 
             Return returnvar ' Return retrieved value.
         Catch ex As Exception
@@ -98,6 +99,7 @@ Module RegistryModule
             ' SetValue picks the registry type from ValueData's .NET type, for example Integer
             ' becomes DWORD and String becomes a string value.
             MyKey.SetValue(ValueName, ValueData)
+            MyKey.Close()
         Catch ex As Exception
             Throw New Exception("Error saving to registry")
         End Try
@@ -124,9 +126,10 @@ Module RegistryModule
                     Exit Sub
             End Select
 
-            ' Throws when ValueName does not exist, and throws on a Nothing key when KeyPath is
-            ' missing. Both cases end in the empty Catch.
-            MyKey.DeleteValue(ValueName)
+            ' A missing ValueName is ignored; a Nothing key, when KeyPath is missing, throws and
+            ' ends in the empty Catch.
+            MyKey.DeleteValue(ValueName, False)
+            MyKey.Close()
         Catch ex As Exception
 
         End Try
@@ -156,8 +159,9 @@ Module RegistryModule
                     Exit Sub
             End Select
 
-            ' Throws when KeyName does not exist under KeyPath.
-            MyKey.DeleteSubKeyTree(KeyName)
+            ' A KeyName that does not exist under KeyPath is ignored.
+            MyKey.DeleteSubKeyTree(KeyName, False)
+            MyKey.Close()
         Catch ex As Exception
 
         End Try
