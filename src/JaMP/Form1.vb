@@ -25,14 +25,14 @@ Partial Public Class Form1
         If Message = "" Then
             Call Activate()
         Else
-            ' Messages have the form "path|verb": spore(0) is the path and spore(1) is "Play" or
+            ' Messages have the form "path|verb": Parts(0) is the path and Parts(1) is "Play" or
             ' "Add"; other verbs are ignored.
-            Dim spore() As String = Split(Message, "|")
-            Select Case spore(1)
+            Dim Parts() As String = Split(Message, "|")
+            Select Case Parts(1)
                 Case "Play"
-                    Call PlayForeign(spore(0))
+                    Call PlayForeign(Parts(0))
                 Case "Add"
-                    Playlist.Items.Add(StringParsing.PrepareForPL(spore(0)))
+                    Playlist.Items.Add(StringParsing.PrepareForPL(Parts(0)))
             End Select
         End If
     End Sub
@@ -107,8 +107,8 @@ Partial Public Class Form1
                 Try
                     ' The first GIF whose name begins with the playlist name becomes its picture;
                     ' errors only lose the picture.
-                    Dim mymygifs() As String = IO.Directory.GetFiles(Application.StartupPath & "\Playlists\", StringParsing.GetFileNameOnly(SingleFile) & "*.gif", IO.SearchOption.TopDirectoryOnly)
-                    For Each GifPic As String In mymygifs
+                    Dim Gifs() As String = IO.Directory.GetFiles(Application.StartupPath & "\Playlists\", StringParsing.GetFileNameOnly(SingleFile) & "*.gif", IO.SearchOption.TopDirectoryOnly)
+                    For Each GifPic As String In Gifs
                         menuSwitch.Items(Count).Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(GifPic)))
                         Exit For
                     Next
@@ -548,24 +548,24 @@ Partial Public Class Form1
             If Playlist.SelectedItem IsNot Nothing Then Call PlayThis(Playlist.SelectedItem.ToString)
         ElseIf e.KeyCode = Keys.Add Then
             'Moving playlist items down
-            Dim selectmod As Integer = Playlist.SelectedIndex
-            Dim inmod As Object = Playlist.SelectedItem
+            Dim MovedIndex As Integer = Playlist.SelectedIndex
+            Dim MovedItem As Object = Playlist.SelectedItem
             ' Numeric keypad plus moves the selected entry one place down and minus one place up.
             ' The entry is removed and reinserted, then reselected because removal drops its
             ' selection; only SelectedIndex, the first selected entry, moves.
-            If selectmod <> -1 AndAlso selectmod + 1 < Playlist.Items.Count Then
-                Playlist.Items.RemoveAt(selectmod)
-                Playlist.Items.Insert(selectmod + 1, inmod)
-                Playlist.SelectedItem = inmod
+            If MovedIndex <> -1 AndAlso MovedIndex + 1 < Playlist.Items.Count Then
+                Playlist.Items.RemoveAt(MovedIndex)
+                Playlist.Items.Insert(MovedIndex + 1, MovedItem)
+                Playlist.SelectedItem = MovedItem
             End If
         ElseIf e.KeyCode = Keys.Subtract Then
             'Moving playlist items up
-            Dim selectmod As Integer = Playlist.SelectedIndex
-            Dim inmod As Object = Playlist.SelectedItem
-            If selectmod <> -1 AndAlso selectmod > 0 Then
-                Playlist.Items.RemoveAt(selectmod)
-                Playlist.Items.Insert(selectmod - 1, inmod)
-                Playlist.SelectedItem = inmod
+            Dim MovedIndex As Integer = Playlist.SelectedIndex
+            Dim MovedItem As Object = Playlist.SelectedItem
+            If MovedIndex <> -1 AndAlso MovedIndex > 0 Then
+                Playlist.Items.RemoveAt(MovedIndex)
+                Playlist.Items.Insert(MovedIndex - 1, MovedItem)
+                Playlist.SelectedItem = MovedItem
             End If
         ElseIf e.KeyCode = Keys.Delete Then
             For i As Integer = Playlist.SelectedIndices.Count - 1 To 0 Step -1
@@ -740,13 +740,13 @@ Partial Public Class Form1
     Private Sub CopySelectedItemsToToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopySelectedItemsToToolStripMenuItem.Click
         Dim CopyDestination As String = FileIO.BrowseForFolder(True, "Select destination folder:")
         If CopyDestination <> "" Then
-            Dim spore As String
+            Dim FilePath As String
             ' CopyDestination is joined to the file name with no separator added, so it must end
             ' with one. UICancelOption.DoNothing makes a cancelled dialog skip that file instead
             ' of throwing.
             For Each item As Integer In Playlist.SelectedIndices
-                spore = StringParsing.RestoreFromPL(Playlist.Items.Item(item))
-                My.Computer.FileSystem.CopyFile(spore, CopyDestination & StringParsing.GetFileNameWithExtension(spore), Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                FilePath = StringParsing.RestoreFromPL(Playlist.Items.Item(item))
+                My.Computer.FileSystem.CopyFile(FilePath, CopyDestination & StringParsing.GetFileNameWithExtension(FilePath), Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             Next
         End If
     End Sub
@@ -756,8 +756,8 @@ Partial Public Class Form1
         ' during the loop so SelectedIndices stays valid; RemoveNonExistentFromPL then drops,
         ' without a message, the entries whose files are gone.
         For Each item As Integer In Playlist.SelectedIndices
-            Dim spore As String = StringParsing.RestoreFromPL(Playlist.Items.Item(item))
-            My.Computer.FileSystem.DeleteFile(spore, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+            Dim FilePath As String = StringParsing.RestoreFromPL(Playlist.Items.Item(item))
+            My.Computer.FileSystem.DeleteFile(FilePath, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
         Next
         RemoveNonExistentFromPL(False)
     End Sub
@@ -811,8 +811,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AddFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddFilesToolStripMenuItem.Click
-        Dim SearchThisSrting As New OpenFileDialog
-        SearchThisSrting.InitialDirectory = AddPath
+        Dim Dialog As New OpenFileDialog
+        Dialog.InitialDirectory = AddPath
 
         Dim FilterList() As String = Nothing
         FilterList = Split(AllSettings.AdvancedSettings.TextBox_SearchCriteria, ";")
@@ -831,16 +831,16 @@ Partial Public Class Form1
         End If
 
         ' Set up the File Type Filter
-        SearchThisSrting.Filter = CurrentOption
-        SearchThisSrting.FilterIndex = 1
+        Dialog.Filter = CurrentOption
+        Dialog.FilterIndex = 1
         ' Instruct the dialog box to restore 
         ' the current directory before closing.
-        SearchThisSrting.RestoreDirectory = True
-        SearchThisSrting.Multiselect = True
-        If SearchThisSrting.ShowDialog = DialogResult.OK Then
-            AddPath = System.IO.Path.GetDirectoryName(SearchThisSrting.FileNames(0))
+        Dialog.RestoreDirectory = True
+        Dialog.Multiselect = True
+        If Dialog.ShowDialog = DialogResult.OK Then
+            AddPath = System.IO.Path.GetDirectoryName(Dialog.FileNames(0))
             Dim MyAdd As New AddFiles
-            MyAdd.AddItems(SearchThisSrting.FileNames, Playlist)
+            MyAdd.AddItems(Dialog.FileNames, Playlist)
         End If
 
 

@@ -59,21 +59,21 @@ Public Class FormAssociations
         DrawAssociatedIcon()
     End Sub
     Private Sub DrawAssociatedIcon()
-        Dim pLage As IntPtr, pSmal As IntPtr
+        Dim pLarge As IntPtr, pSmall As IntPtr
         Dim exeName As String = Split(IconName, ",")(0)
         Dim Index As Integer = CInt(Split(IconName, ",")(1))
         ' Extracts one icon at Index. A zero handle means no icon, and that PictureBox keeps its
         ' old image.
-        ExtractIconEx(exeName, Index, pLage, pSmal, 1)
-        If pLage.Equals(IntPtr.Zero) = False Then
-            Dim ic As Icon = Icon.FromHandle(pLage)
+        ExtractIconEx(exeName, Index, pLarge, pSmall, 1)
+        If pLarge.Equals(IntPtr.Zero) = False Then
+            Dim ic As Icon = Icon.FromHandle(pLarge)
             PictureBox1.Image = ic.ToBitmap
-            DestroyIcon(pLage)
+            DestroyIcon(pLarge)
         End If
-        If pSmal.Equals(IntPtr.Zero) = False Then
-            Dim ic As Icon = Icon.FromHandle(pSmal)
+        If pSmall.Equals(IntPtr.Zero) = False Then
+            Dim ic As Icon = Icon.FromHandle(pSmall)
             PictureBox2.Image = ic.ToBitmap
-            DestroyIcon(pSmal)
+            DestroyIcon(pSmall)
         End If
     End Sub
 

@@ -39,8 +39,8 @@ Module StringParsing
         returnvar = StrReverse(FullPath)   'Reverse the string
         ' The trailing "\" is kept: "C:\Music\song.mp3" gives "C:\Music\". A path with no "\"
         ' gives "".
-        Dim FleLen As Integer = Len(Split(returnvar, "\")(0)) 'Get the filename length
-        returnvar = Left(StrReverse(returnvar), Len(returnvar) - FleLen) 'Get directory path
+        Dim FileNameLength As Integer = Len(Split(returnvar, "\")(0)) 'Get the filename length
+        returnvar = Left(StrReverse(returnvar), Len(returnvar) - FileNameLength) 'Get directory path
 
         Return returnvar
     End Function
