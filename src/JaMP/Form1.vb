@@ -532,7 +532,7 @@ Partial Public Class Form1
                 If Removed = 0 Then
                     MsgBox("No dead links found!", MsgBoxStyle.Information)
                 Else
-                    MsgBox("All " & CStr(Removed) & " dead links removed from playlist!", MsgBoxStyle.Information)
+                    MsgBox("All " & Removed & " dead links removed from playlist!", MsgBoxStyle.Information)
                 End If
             End If
         End If
@@ -660,7 +660,7 @@ Partial Public Class Form1
                 If Removed = 0 Then
                     MsgBox("No duplicates found!", MsgBoxStyle.Information)
                 Else
-                    MsgBox("All " & CStr(Removed) & " duplicates removed from playlist!", MsgBoxStyle.Information)
+                    MsgBox("All " & Removed & " duplicates removed from playlist!", MsgBoxStyle.Information)
                 End If
             End If
         End If
@@ -709,9 +709,8 @@ Partial Public Class Form1
         ' Continues after the last hit without wrapping; it does nothing until Find has succeeded,
         ' or when the last hit was the final entry.
         If LastFound > -1 And LastFound < Playlist.Items.Count - 1 Then
-            Dim FindThis As String = PLFindSearchCriteria
             For f As Integer = LastFound + 1 To Playlist.Items.Count - 1
-                If UCase(StringParsing.RestoreFromPL(Playlist.Items.Item(f).ToString)) Like UCase(FindThis) Then
+                If UCase(StringParsing.RestoreFromPL(Playlist.Items.Item(f).ToString)) Like UCase(PLFindSearchCriteria) Then
                     Playlist.SelectedItems.Clear()
                     Playlist.SetSelected(f, True)
                     Playlist.Select()
@@ -814,8 +813,7 @@ Partial Public Class Form1
         Dim Dialog As New OpenFileDialog
         Dialog.InitialDirectory = AddPath
 
-        Dim FilterList() As String = Nothing
-        FilterList = Split(AllSettings.AdvancedSettings.TextBox_SearchCriteria, ";")
+        Dim FilterList() As String = Split(AllSettings.AdvancedSettings.TextBox_SearchCriteria, ";")
 
         Dim CurrentOption As String
         If AllSettings.AdvancedSettings.CheckBox_RestrictFileTypes Then

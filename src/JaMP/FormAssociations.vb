@@ -5,8 +5,7 @@ Public Class FormAssociations
 
         For Each cont As Control In GroupBox1.Controls
             If TypeOf cont Is CheckBox Then
-                Dim chk As CheckBox = CType(cont, CheckBox)
-                chk.Checked = True
+                CType(cont, CheckBox).Checked = True
             End If
         Next
 
@@ -15,8 +14,7 @@ Public Class FormAssociations
     Private Sub buttonDeSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonDeSelect.Click
         For Each cont As Control In GroupBox1.Controls
             If TypeOf cont Is CheckBox Then
-                Dim chk As CheckBox = CType(cont, CheckBox)
-                chk.Checked = False
+                CType(cont, CheckBox).Checked = False
             End If
         Next
 
@@ -66,13 +64,11 @@ Public Class FormAssociations
         ' old image.
         ExtractIconEx(exeName, Index, pLarge, pSmall, 1)
         If pLarge.Equals(IntPtr.Zero) = False Then
-            Dim ic As Icon = Icon.FromHandle(pLarge)
-            PictureBox1.Image = ic.ToBitmap
+            PictureBox1.Image = Icon.FromHandle(pLarge).ToBitmap
             DestroyIcon(pLarge)
         End If
         If pSmall.Equals(IntPtr.Zero) = False Then
-            Dim ic As Icon = Icon.FromHandle(pSmall)
-            PictureBox2.Image = ic.ToBitmap
+            PictureBox2.Image = Icon.FromHandle(pSmall).ToBitmap
             DestroyIcon(pSmall)
         End If
     End Sub
@@ -166,7 +162,6 @@ Public Class FormAssociations
         ' Same command as open, with a trailing |Add argument that marks the add verb.
         RegReader.RegistryModule.SaveToRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\shell\add\command", "", Command & " |Add")
 
-        IconName = ""
         IconName = RegReader.RegistryModule.GetFromRegistry(RegReader.RegistryModule.HKEYEnum.HKEY_CURRENT_USER, "SOFTWARE\Classes\JaMP.Sound.File\DefaultIcon", "")
         ' No stored icon, so store shell32.dll,116 and notify the shell once.
         If IconName = "" Then

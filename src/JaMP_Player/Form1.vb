@@ -189,9 +189,8 @@ Partial Public Class Form1
         Try
             ' The click's X position relative to the bar width gives a fraction. For example, X =
             ' 150 on a 300-pixel bar seeks to half of BYTEduration.
-            Dim percent As Double = (CDbl(e.X) / CDbl(Progress.Width))
             ' Any exception from this seek is discarded.
-            Player.Ctlcontrols_currentBYTEPosition = percent * Player.currentMedia.BYTEduration
+            Player.Ctlcontrols_currentBYTEPosition = (e.X / Progress.Width) * Player.currentMedia.BYTEduration
         Catch
         End Try
     End Sub

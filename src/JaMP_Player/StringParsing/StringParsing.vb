@@ -92,10 +92,8 @@ Module StringParsing
 
     Public Function RestoreFromPL(ByVal PLString As String) As String
         'Restores the FullPath from PL string
-        Dim returnvar As String = PLString
         ' Returns only the text between the first and second "|". A string with no "|" throws.
-        returnvar = Split(returnvar, "|")(1) ' Point to path after the "|"
-        Return returnvar
+        Return Split(PLString, "|")(1) ' Point to path after the "|"
     End Function
 End Module
 End Namespace
