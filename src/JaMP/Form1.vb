@@ -724,13 +724,9 @@ Partial Public Class Form1
 
     Private Sub Player_PlayStateChange(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles Player.PlayStateChange
         If FormHasLoaded Then
-            '1 = Stopped
-            '2 = Paused
-            '3 = Playing
-            '8 = MediaEnded
-            If e.newState = 2 Then buttonPause.Text = "Play"
-            If e.newState = 3 Then buttonPause.Text = "Pause"
-            If e.newState = 8 Then EndOfStream = True
+            If e.newState = WMPLib.WMPPlayState.wmppsPaused Then buttonPause.Text = "Play"
+            If e.newState = WMPLib.WMPPlayState.wmppsPlaying Then buttonPause.Text = "Pause"
+            If e.newState = WMPLib.WMPPlayState.wmppsMediaEnded Then EndOfStream = True
             ' Refreshes the title at once instead of waiting up to 300 ms for Timer2.
             Timer2_Tick(Nothing, Nothing)
         End If
