@@ -544,6 +544,11 @@ Public Class JaMPTests
             Assert.Equal(W(0), F.Player.URL)
             F.buttonNext.PerformClick()
             Assert.Equal(StringParsing.RestoreFromPL(F.Playlist.SelectedItem.ToString), F.Player.URL)
+            F.radioRepeat.Checked = True
+            Dim Gone As String = F.Player.URL
+            IO.File.Delete(Gone)
+            Assert.Equal("Could not open file: " & vbNewLine & Gone, UI.Answer(DialogResult.OK, Sub() F.buttonNext.PerformClick()))
+            Assert.False(F.IsDisposed)
         End Sub)
     End Sub
 

@@ -594,8 +594,8 @@ Partial Public Class Form1
                 Call PlayThis(Playlist.SelectedItem)
             End If
         ElseIf radioRepeat.Checked Then
-            ' Reassigning the same URL restarts the current track.
-            Player.URL = Player.URL
+            ' Reassigning the same URL restarts the current track; PlayForeign says so when it is gone.
+            Call PlayForeign(Player.URL, True)
         ElseIf radioShufle.Checked Then
             Playlist.SelectedItems.Clear()
             If Playlist.Items.Count > 0 Then
@@ -624,7 +624,7 @@ Partial Public Class Form1
                 Call PlayThis(Playlist.SelectedItem)
             End If
         ElseIf radioRepeat.Checked Then
-            Player.URL = Player.URL
+            Call PlayForeign(Player.URL, True)
         ElseIf radioShufle.Checked Then
             ' Shuffle goes back through the play history rather than the list order; an empty
             ' string means nothing earlier, and only beeps.
