@@ -24,7 +24,7 @@ Namespace My
         Public Sub DeleteFile(ByVal File As String, ByVal ShowUI As Microsoft.VisualBasic.FileIO.UIOption, ByVal Recycle As Microsoft.VisualBasic.FileIO.RecycleOption, ByVal OnUserCancel As Microsoft.VisualBasic.FileIO.UICancelOption)
             If Recycle = Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin Then
                 Dim Trash As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Trash", "files")
-                Dim Recycled As String = IO.Path.Combine(Trash, StringParsing.GetFileNameWithExtension(File))
+                Dim Recycled As String = IO.Path.Combine(Trash, StringParsing.GetFileNameWithExtension(File.Replace("/", "\")))
                 IO.Directory.CreateDirectory(Trash)
                 If IO.File.Exists(Recycled) Then IO.File.Delete(Recycled)
                 IO.File.Move(File, Recycled)
